@@ -1011,6 +1011,12 @@ Public Class Form1
         tm2.Text = "Delete"
         Dim tm3 As New ToolStripMenuItem
         tm3.Text = "Rename"
+        AddHandler tm1.Click, AddressOf butOpenDXF_Click
+        AddHandler tm2.Click, AddressOf butClean_Click
+        AddHandler tm3.Click, Sub()
+                                  Me.tvSections.LabelEdit = True
+                                  Me.tvSections.Nodes(0).BeginEdit()
+                              End Sub
 
         Me.tvMenu.Items.AddRange(New ToolStripMenuItem() {tm1, tm2, tm3})
         ' A new menu is built on every tree reset and attached to the root node only, not to its
