@@ -98,6 +98,7 @@ Partial Class Form1
         '
         'tvSections
         '
+        Me.tvSections.HideSelection = False
         Me.tvSections.Location = New System.Drawing.Point(22, 154)
         Me.tvSections.Name = "tvSections"
         TreeNode1.Name = "ndHeader"
@@ -214,6 +215,7 @@ Partial Class Form1
         '
         'ListView1
         '
+        Me.ListView1.HideSelection = False
         Me.ListView1.Items.AddRange(New System.Windows.Forms.ListViewItem() {ListViewItem1, ListViewItem2, ListViewItem3})
         Me.ListView1.Location = New System.Drawing.Point(261, 154)
         Me.ListView1.MultiSelect = False
