@@ -6,11 +6,6 @@ Public Class FindTests
         Return Application.OpenForms.OfType(Of Global.TestDxfReader.FormFind)().Single()
     End Function
 
-    Private Function Results(ByVal find As Global.TestDxfReader.FormFind) As String()
-        Return find.lvResults.Items.Cast(Of ListViewItem).Select(
-            Function(r) String.Join("|", r.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(c) c.Text))).ToArray()
-    End Function
-
     <Fact>
     Public Sub FindFromTopListsNodeAndValuesAndShowsTheChosenRow()
         Parse(SamplePath)
@@ -23,7 +18,7 @@ Public Class FindTests
         Assert.Equal({"SECTION/TABLES/LAYERs/図面枠||",
                       "SECTION/TABLES/LAYERs/図面枠|2|図面枠",
                       "SECTION/BLOCKS/Frame/LINE|8|図面枠",
-                      "SECTION/ENTITIES/INSERT|8|図面枠"}, Results(find))
+                      "SECTION/ENTITIES/INSERT|8|図面枠"}, Rows(find.lvResults))
 
         find.lvResults.Items(3).Selected = True
         Assert.Same(Node("ENTITIES", "INSERT"), Form.tvSections.SelectedNode)

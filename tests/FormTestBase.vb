@@ -33,9 +33,9 @@ Public MustInherit Class FormTestBase
         Return nd
     End Function
 
-    ''' <summary>The main form's list, a row a string, its cells joined by "|".</summary>
-    Protected Function Rows() As String()
-        Return Form.ListView1.Items.Cast(Of ListViewItem).Select(
+    ''' <summary>A list's rows, a row a string, its cells joined by "|"; the main form's list by default.</summary>
+    Protected Function Rows(Optional ByVal list As ListView = Nothing) As String()
+        Return If(list, Form.ListView1).Items.Cast(Of ListViewItem).Select(
             Function(r) String.Join("|", r.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(c) c.Text))).ToArray()
     End Function
 
