@@ -25,10 +25,10 @@ End Class
 
 ''' <summary>A record: its pairs from its "0 TYPE" pair on.</summary>
 Public MustInherit Class DxfRecord
-    Public ReadOnly Property DxfElements As New DxfElements
+    Public ReadOnly Property DxfElements As DxfElements
 
     Protected Sub New(elements As DxfElements)
-        DxfElements.AddRange(elements)
+        DxfElements = elements
     End Sub
 
     Friend Function Field(groupCode As Integer) As String
