@@ -294,9 +294,9 @@ Public Class Form1
         Me.tvSections.Nodes(0).Nodes("ndBlocks").Tag = Data
         Data = New TreeNodeData("SEC_CLASSES", Secs.ClassesSection)
         Me.tvSections.Nodes(0).Nodes("ndClasses").Tag = Data
-        Data = New TreeNodeData("SEC_ENTITIES", Secs.ClassesSection)
+        Data = New TreeNodeData("SEC_ENTITIES", Secs.EntitiesSection)
         Me.tvSections.Nodes(0).Nodes("ndEntities").Tag = Data
-        Data = New TreeNodeData("SEC_OBJECTS", Secs.ClassesSection)
+        Data = New TreeNodeData("SEC_OBJECTS", Secs.ObjectsSection)
         Me.tvSections.Nodes(0).Nodes("ndObjects").Tag = Data
 
 
@@ -1004,6 +1004,7 @@ Public Class Form1
 
     'ContextMenuを作成してTreeViewへ設定
     Sub AddContextMenu()
+        If Not tvMenu Is Nothing Then tvMenu.Dispose()
         tvMenu = New ContextMenuStrip
         Dim tm1 As New ToolStripMenuItem
         tm1.Text = "Open"
@@ -1019,8 +1020,8 @@ Public Class Form1
                               End Sub
 
         Me.tvMenu.Items.AddRange(New ToolStripMenuItem() {tm1, tm2, tm3})
-        ' A new menu is built on every tree reset and attached to the root node only, not to its
-        ' children.
+        ' A new menu, replacing the disposed previous one, is built on every tree reset and attached
+        ' to the root node only, not to its children.
         Me.tvSections.Nodes(0).ContextMenuStrip = tvMenu
     End Sub
 
@@ -1097,14 +1098,15 @@ Public Class Form1
     End Function
 
     Public Function FindWordInListView(ByVal word As String, ByVal FromTop As Boolean, ByVal part As Boolean, ByVal nocase As Boolean) As Integer
-        ' Exact, case-sensitive comparison only. The first row whose text or any subitem equals
+        ' The first row from the top, or after the selected row, whose text or any subitem matches
         ' word wins, and -1 is returned when none does.
-        For r As Integer = 0 To ListView1.Items.Count - 1
-            If ListView1.Items(r).Text = word Then
+        Dim first As Integer = If(FromTop OrElse ListView1.SelectedIndices.Count = 0, 0, ListView1.SelectedIndices(0) + 1)
+        For r As Integer = first To ListView1.Items.Count - 1
+            If CompareString(ListView1.Items(r).Text, word, part, nocase) Then
                 Return r
             End If
             For c As Integer = 0 To ListView1.Items(r).SubItems.Count - 1
-                If ListView1.Items(r).SubItems(c).Text = word Then
+                If CompareString(ListView1.Items(r).SubItems(c).Text, word, part, nocase) Then
                     Return r
                 End If
             Next
