@@ -25,7 +25,7 @@ Public Class Form1
     Dim Version As String = CStr(My.Settings.Item("Version"))
     Dim AppTitle As String = "DXFファイルの解析(" + Version + ")"
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butParsing.Click
+    Private Sub butParsing_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butParsing.Click
         Dim dlg As New OpenFileDialog()
         tbFileName.BackColor = Color.White
 
