@@ -22,7 +22,7 @@ Public Class Form1
     Dim StartNode As TreeNode
     Dim FoundNode As TreeNode
     Dim FoundElementIndex As Integer
-    Dim Version As String = CStr(My.Settings.Item("Version"))
+    Dim Version As String = My.Settings.Version
     Dim AppTitle As String = "DXFファイルの解析(" + Version + ")"
 
     Private Sub butParsing_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butParsing.Click
