@@ -82,11 +82,10 @@ Public Class Form1
 
                 'DXFファイル情報表示
                 '==================
-                Dim mt As String = DxfDoc.ModifiedTime
-                Me.txModifiedTime.Text = mt
+                Me.txModifiedTime.Text = DxfDoc.ModifiedTime
                 Me.txReportFileName.Text = DxfDoc.ReportFileName
                 Me.txLineCount.Text = DxfDoc.LineCount
-                Dim i As Integer = (DxfDoc.FilePath.LastIndexOf(DxfDoc.FileName))
+                Dim i As Integer = DxfDoc.FilePath.LastIndexOf(DxfDoc.FileName)
                 ' Makes the parsed file's folder the process current directory, which the next
                 ' dialog opens in. Example: FilePath "C:\dwg\a.dxf" and FileName "a.dxf" give i =
                 ' 7, leaving "C:\dwg\". If FileName is not found, i is -1 and Remove throws, which
@@ -271,7 +270,6 @@ Public Class Form1
         Me.tvSections.Nodes(0).Expand()
 
         Dim Secs As DxfSections
-        Dim Tables As DxfTables
         Dim Blocks As DxfBlocks
         Dim Entities As DxfEntities
 
@@ -773,9 +771,6 @@ Public Class Form1
         Me.ListView1.Columns(0).Width = 150
         Me.ListView1.Columns(1).Width = 100
 
-        Dim iCount As Integer
-        iCount = header.Variables.Count
-
         Dim LitViewItem As ListViewItem
         For Each VData In header.Variables
 
@@ -825,9 +820,7 @@ Public Class Form1
             Me.ListView1.Columns.Add("行番号")
             Me.ListView1.Columns(1).Width = 150
 
-            Dim lno As Integer
             For Each eData In table.DxfElements
-                lno = eData.LineNo
                 LitViewItem = New ListViewItem(eData.GroupCode.ToString, 0)
                 LitViewItem.SubItems.Add(eData.Value)
                 LitViewItem.SubItems.Add(eData.LineNo)
@@ -1032,13 +1025,11 @@ Public Class Form1
     Public Function FindTextInSelectedNode(ByVal options As FindData, ByRef results As Collection) As String
         ' SelectedNode is Nothing when no node is selected; FindAndMakeResult turns that into a
         ' message.
-        Dim r As String = FindAndMakeResult(Me.tvSections.SelectedNode, options, results)
-        Return r
+        Return FindAndMakeResult(Me.tvSections.SelectedNode, options, results)
     End Function
 
     Public Function FindTextFromTop(ByVal options As FindData, ByRef results As Collection) As String
-        Dim r As String = FindAndMakeResult(Me.tvSections.Nodes(0), options, results)
-        Return r
+        Return FindAndMakeResult(Me.tvSections.Nodes(0), options, results)
     End Function
 
 
@@ -1083,14 +1074,14 @@ Public Class Form1
                 ' searched.
                 If nodeChild.Nodes.Count > 0 Then
                     'childノードが存在する行ではTABLEやDxfElementは参照できない
-                    Dim cnt As Integer = FindWordInNodes(nodeChild, path2, options, results)
+                    FindWordInNodes(nodeChild, path2, options, results)
                 Else
                     'リーフノードはDxfElement
-                    Dim cnt As Integer = FindValue(nodeChild, path2, options, results)
+                    FindValue(nodeChild, path2, options, results)
                 End If
             Next
         Else
-            Dim n As Integer = FindValue(nodeFind, path, options, results)
+            FindValue(nodeFind, path, options, results)
         End If
         ' Returns the running size of the shared collection, not the number of matches found under
         ' this node.
